@@ -578,9 +578,9 @@ Public Class frmUpdater
   End Sub
 
   Private Sub Warte(ByVal Sekunden As Double)
-    Dim fStart As Double = Timer
+    Dim fStart As Double = DateAndTime.Timer
 
-    While Timer < fStart + Sekunden
+    While DateAndTime.Timer < fStart + Sekunden
       Application.DoEvents()
     End While
   End Sub
