@@ -229,6 +229,7 @@ Public Class frmUpdater
 
         fs.Flush()
         fs.Close()
+        resp.Close()
       End If
     Catch ex
       DateiDownload = False
