@@ -20,6 +20,9 @@ Public Class frmUpdater
 
     sText = ClearString(Pfad)
     lStelle = InStrRev(sText, "\")
+    If lStelle = 0 Then
+      lStelle = InStrRev(sText, "/")
+    End If
     sDateiPfad = Mid(sText, 1, lStelle - 1)
     sDateiName = Mid(sText, lStelle + 1, Len(sText) - lStelle)
   End Sub
@@ -473,7 +476,7 @@ Public Class frmUpdater
   End Function
 
   Private Sub cmdPfad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPfad.Click
-    LookForUpdates("")
+    LookForUpdates(ExeOeffnen(sDateiPfad))
   End Sub
 
   Private Function CheckForExe(ByVal ExeName As String) As Boolean

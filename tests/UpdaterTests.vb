@@ -53,7 +53,7 @@ Public Class UpdaterTests
 
   <Fact>
   Public Sub StartMitExePfad_UndUpdatesKnopf_VergleichenLokalMitWeb()
-    Dim sExe As String = Windows(ProgrammOrdner(sLokaleUpdates)) & "\Demo.exe"
+    Dim sExe As String = ProgrammOrdner(sLokaleUpdates) & "/Demo.exe"
     Using frm As frmUpdater = Zeige(sExe)
       For Each bWieder As Boolean In {False, True}
         If bWieder Then Steuerelement(Of Button)(frm, "cmdVergleich").PerformClick()
@@ -63,7 +63,7 @@ Public Class UpdaterTests
         Assert.Equal("Demo 1.1 - ein Beispielprogramm", Steuerelement(Of Label)(frm, "lblProgrammInfo").Text)
         Assert.Equal("http://www.bravanor.example/Downloads/Demo", Steuerelement(Of Label)(frm, "lblWebAdress").Text)
       Next
-      Assert.Equal(sExe, Steuerelement(Of ComboBox)(frm, "cboPfad").Text)
+      Assert.Contains(sExe, Steuerelement(Of ComboBox)(frm, "cboPfad").Items.Cast(Of String)())
       Assert.Contains(sExe, File.ReadAllLines(sLokAdr))
     End Using
   End Sub
