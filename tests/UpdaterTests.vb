@@ -5,7 +5,7 @@ Public Class UpdaterTests
   Private ReadOnly sLokAdr As String = Path.Combine(Application.StartupPath, "LokAdr.txt")
   Private ReadOnly sWebOrdner As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/site/Downloads/Demo/")
 
-  ' A local Updates.txt: Demo.dat is older than on the web, Liesmich.txt as new, Daten/Karte.dat is missing.
+  ' A local Updates.txt: Demo.dat is older than on the web, Liesmich.txt as new as there, Daten/Karte.dat is missing.
   Private ReadOnly sLokaleUpdates As String = Join({"Bitte diese Datei nicht manuell verändern!", "Demo 1.0",
     "http://www.bravanor.example/Downloads/Demo", "Demo.dat,Liesmich.txt",
     "2025-11-02" & vbTab & "[0]Erste Version", "2025-11-02" & vbTab & "[1]Erste Fassung"}, vbCrLf)
@@ -83,6 +83,7 @@ Public Class UpdaterTests
     Dim sOrdner As String = ProgrammOrdner(sLokaleUpdates)
     Using frm As frmUpdater = Zeige(Windows(sOrdner) & "\Demo.exe")
       Dim grd As DataGridView = Steuerelement(Of DataGridView)(frm, "grdFiles")
+      ' Liesmich.txt ticked by hand (a text file, decoded), and a name that leads outside the folder.
       grd.Item(0, 1).Value = True
       grd.Rows.Add(True, "../Projekte.txt", "", "")
       Steuerelement(Of Button)(frm, "cmdDownload").PerformClick()
