@@ -92,7 +92,7 @@ Public Class UpdaterTests
       Assert.Equal("Demo 1.1" & vbCrLf & "Grüße aus dem Beispielordner." & vbCrLf, File.ReadAllText(Path.Combine(sOrdner, "Liesmich.txt")))
       Assert.False(File.Exists(Path.Combine(sOrdner, "../Projekte.txt")))
       Assert.Equal("Demo.dat,Liesmich.txt,Daten/Karte.dat", File.ReadAllLines(Path.Combine(sOrdner, "Updates.txt"))(3))
-      ' The rewritten Updates.txt keeps the two local updates and adds one a downloaded file: nothing is newer now.
+      ' The rewritten Updates.txt keeps the two local updates and adds one line per downloaded file: nothing is newer now.
       Steuerelement(Of Button)(frm, "cmdVergleich").PerformClick()
       Assert.Equal(5, Steuerelement(Of DataGridView)(frm, "grdLokal").Rows.Count)
       Assert.Equal(New Object() {Nothing, Nothing, Nothing}, Markiert(frm))
