@@ -578,7 +578,12 @@ Public Class frmUpdater
   End Sub
 
   Private Sub picLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picLogo.Click
-    Call System.Diagnostics.Process.Start("http://www.Bravanor.example")
+    Try
+      Call System.Diagnostics.Process.Start("http://www.Bravanor.example")
+    Catch ex As System.ComponentModel.Win32Exception
+      ' Ohne Windows-Shell (Mono) öffnet xdg-open die URL im Browser
+      Call System.Diagnostics.Process.Start("xdg-open", "http://www.Bravanor.example")
+    End Try
   End Sub
 
   Private Sub Warte(ByVal Sekunden As Double)
