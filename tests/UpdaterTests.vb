@@ -118,4 +118,22 @@ Public Class UpdaterTests
     prc.Kill()
   End Sub
 
+  <Fact>
+  Public Sub LogoKlick_OeffnetDieWebseiteImBrowser()
+    ' BROWSER, the browser that xdg-open runs outside a desktop, is a script that writes down the URL it gets.
+    Dim sOrdner As String = Path.GetDirectoryName(ProgrammOrdner(""))
+    Dim sSkript As String = Path.Combine(sOrdner, "browser.sh")
+    File.WriteAllText(sSkript, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & sOrdner & "/url.txt""" & vbLf)
+    Process.Start("chmod", "+x " & sSkript).WaitForExit()
+    Environment.SetEnvironmentVariable("BROWSER", sSkript)
+    Using frm As frmUpdater = Zeige("")
+      GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Steuerelement(Of PictureBox)(frm, "picLogo"), {EventArgs.Empty})
+    End Using
+    For i As Integer = 1 To 100
+      If File.Exists(sOrdner & "/url.txt") AndAlso File.ReadAllText(sOrdner & "/url.txt") <> "" Then Exit For
+      Threading.Thread.Sleep(100)
+    Next
+    Assert.Equal("http://www.Bravanor.example" & vbLf, File.ReadAllText(sOrdner & "/url.txt"))
+  End Sub
+
 End Class
