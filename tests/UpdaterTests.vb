@@ -123,17 +123,18 @@ Public Class UpdaterTests
     ' BROWSER, the browser that xdg-open runs outside a desktop, is a script that writes down the URL it gets.
     Dim sOrdner As String = Path.GetDirectoryName(ProgrammOrdner(""))
     Dim sSkript As String = Path.Combine(sOrdner, "browser.sh")
-    File.WriteAllText(sSkript, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & sOrdner & "/url.txt""" & vbLf)
+    Dim sUrlDatei As String = Path.Combine(sOrdner, "url.txt")
+    File.WriteAllText(sSkript, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & sUrlDatei & """" & vbLf)
     Process.Start("chmod", "+x " & sSkript).WaitForExit()
     Environment.SetEnvironmentVariable("BROWSER", sSkript)
     Using frm As frmUpdater = Zeige("")
       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Steuerelement(Of PictureBox)(frm, "picLogo"), {EventArgs.Empty})
     End Using
     For i As Integer = 1 To 100
-      If File.Exists(sOrdner & "/url.txt") AndAlso File.ReadAllText(sOrdner & "/url.txt") <> "" Then Exit For
+      If File.Exists(sUrlDatei) AndAlso File.ReadAllText(sUrlDatei) <> "" Then Exit For
       Threading.Thread.Sleep(100)
     Next
-    Assert.Equal("http://www.Bravanor.example" & vbLf, File.ReadAllText(sOrdner & "/url.txt"))
+    Assert.Equal("http://www.Bravanor.example" & vbLf, File.ReadAllText(sUrlDatei))
   End Sub
 
 End Class
