@@ -143,6 +143,7 @@ Public Class frmUpdater
       GetHTMLPage = RepairCrLf(sHTMLText)
     Catch exError As Exception
       MsgBox(exError.Message & vbCrLf & "URL:" & vbCrLf & URL, MsgBoxStyle.Critical, "Fehler beim Laden eines Dokumentes")
+      GetHTMLPage = Nothing
       reqHTTP = Nothing
       resp = Nothing
       req = Nothing
@@ -166,13 +167,17 @@ Public Class frmUpdater
     Return sEnd = ".txt" Or sEnd = ".html" Or sEnd = ".xml"
   End Function
 
-  Private Sub DownloadTextDatei(ByVal sURL As String, ByVal sLocal As String)
+  Private Function DownloadTextDatei(ByVal sURL As String, ByVal sLocal As String) As Boolean
     Dim writer As System.IO.StreamWriter
+    Dim sText As String
 
+    sText = GetHTMLPage(sURL)
+    If sText Is Nothing Then Return False
     writer = New StreamWriter(sLocal)
-    writer.Write(GetHTMLPage(sURL))
+    writer.Write(sText)
     writer.Close()
-  End Sub
+    Return True
+  End Function
 
   Private Function CreateDirectoryIfNotExists(ByVal Pfad As String) As Boolean
     Dim i As Integer
@@ -214,7 +219,7 @@ Public Class frmUpdater
     End If
     Try
       If IsTextDatei(sURL) Then
-        DownloadTextDatei(sURL, sLocal)
+        DateiDownload = DownloadTextDatei(sURL, sLocal)
       Else
         req = System.Net.WebRequest.Create(sURL)
         resp = req.GetResponse()
