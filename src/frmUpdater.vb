@@ -230,18 +230,20 @@ Public Class frmUpdater
         lblInfo.Text = "Dateigröße: " & Length.ToString & " Bytes"
         Application.DoEvents()
 
+        If Length < 0 Then str.CopyTo(fs)
         For b = 1 To Length
           fs.WriteByte(br.ReadByte)
           pgrBalken.Value = CInt(b / Length * 100)
         Next b
 
         fs.Flush()
-        fs.Close()
-        resp.Close()
       End If
     Catch ex
       DateiDownload = False
       MsgBox(ex.Message & vbCrLf & "URL:" & vbCrLf & sURL & vbCrLf & "Lokal:" & vbCrLf & sLocal, MsgBoxStyle.Critical, "Fehler beim Download einer Datei")
+    Finally
+      If fs IsNot Nothing Then fs.Close()
+      If resp IsNot Nothing Then resp.Close()
     End Try
   End Function
 

@@ -83,7 +83,7 @@ Public Class UpdaterTests
     Dim sOrdner As String = ProgrammOrdner(sLokaleUpdates)
     Using frm As frmUpdater = Zeige(Windows(sOrdner) & "\Demo.exe")
       Dim grd As DataGridView = Steuerelement(Of DataGridView)(frm, "grdFiles")
-      ' Liesmich.txt ticked by hand (a text file, decoded), and a name that leads outside the folder.
+      ' Liesmich.txt ticked by hand (a text file, decoded), and a name that leads outside the folder; Daten/Karte.dat comes chunked, with no length.
       grd.Item(0, 1).Value = True
       grd.Rows.Add(True, "../Projekte.txt", "", "")
       Steuerelement(Of Button)(frm, "cmdDownload").PerformClick()
