@@ -136,7 +136,7 @@ Public Class frmUpdater
       req.Method = "GET"
       req.Timeout = 120000
       resp = req.GetResponse()
-      reader = New StreamReader(resp.GetResponseStream, System.Text.Encoding.UTF7)
+      reader = New StreamReader(resp.GetResponseStream, System.Text.Encoding.UTF8)
       sHTMLText = CStr(reader.ReadToEnd())
       reader.Close()
       resp.Close()
