@@ -19,6 +19,7 @@ Public Class frmUpdater
     Dim sText As String
 
     sText = ClearString(Pfad)
+    If InStr(sText, "\") = 0 And InStr(sText, "/") = 0 Then sText = Path.GetFullPath(sText)
     lStelle = InStrRev(sText, "\")
     If lStelle = 0 Then
       lStelle = InStrRev(sText, "/")
@@ -108,6 +109,7 @@ Public Class frmUpdater
       If UBound(sZeile) >= 1 Then
         dDatum = sZeile(0)
         iDatNum = GetFileNumber(sZeile(1))
+        If iDatNum > UBound(tDat) Then Continue For
         sName = tDat(iDatNum).Name
         ' Datum aufzeichnen
         If dDatum > tDat(iDatNum).Changed Then
@@ -164,7 +166,7 @@ Public Class frmUpdater
     Dim sEnd As String
 
     sEnd = LCase(Mid(sDatei, Len(sDatei) - 3, 4))
-    Return sEnd = ".txt" Or sEnd = ".html" Or sEnd = ".xml"
+    Return sEnd = ".txt" Or LCase(Mid(sDatei, Len(sDatei) - 4)) = ".html" Or sEnd = ".xml"
   End Function
 
   Private Function DownloadTextDatei(ByVal sURL As String, ByVal sLocal As String) As Boolean
@@ -451,8 +453,8 @@ Public Class frmUpdater
     Dim sTitel As String
 
     Me.Close()
-    sTitel = Application.ExecutablePath & "," & Application.StartupPath & ",Testnutzer,1,17.9.2008"
-    Process.Start(sTitel)
+    sTitel = Application.StartupPath & ",Testnutzer,1,17.9.2008"
+    Process.Start(Application.ExecutablePath, sTitel)
   End Sub
 
   Private Sub cmdVergleich_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdVergleich.Click
