@@ -128,7 +128,6 @@ Public Class frmUpdater
   Public Function GetHTMLPage(ByVal URL As String) As String
     Dim req As System.Net.WebRequest
     Dim resp As System.Net.WebResponse
-    Dim reqHTTP As System.Net.HttpWebRequest
     Dim reader As StreamReader
     Dim sHTMLText As String
 
@@ -139,14 +138,13 @@ Public Class frmUpdater
       req.Timeout = 120000
       resp = req.GetResponse()
       reader = New StreamReader(resp.GetResponseStream, System.Text.Encoding.UTF8)
-      sHTMLText = CStr(reader.ReadToEnd())
+      sHTMLText = reader.ReadToEnd()
       reader.Close()
       resp.Close()
       GetHTMLPage = RepairCrLf(sHTMLText)
     Catch exError As Exception
       MsgBox(exError.Message & vbCrLf & "URL:" & vbCrLf & URL, MsgBoxStyle.Critical, "Fehler beim Laden eines Dokumentes")
       GetHTMLPage = Nothing
-      reqHTTP = Nothing
       resp = Nothing
       req = Nothing
       Application.Exit()
@@ -158,7 +156,7 @@ Public Class frmUpdater
 
     GetLocalPage = ""
     reader = File.OpenText(sAdr)
-    GetLocalPage = CStr(reader.ReadToEnd)
+    GetLocalPage = reader.ReadToEnd
     reader.Close()
   End Function
 
@@ -285,8 +283,7 @@ Public Class frmUpdater
   Private Sub Vergleich()
     Dim sLocalAdr As String
     Dim sWebAdr As String
-    Dim sHTML As Object
-    Dim iIndex As Int16
+    Dim sHTML As String
 
     lblInfo.Text = "Lokale Updateliste wird untersucht..."
     grdFiles.Rows.Clear()
