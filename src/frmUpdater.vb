@@ -441,7 +441,7 @@ Public Class frmUpdater
     SelbstTest()
   End Sub
 
-  Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub frmUpdater_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     lblInfo.Text = ""
     InitUpdater()
   End Sub
