@@ -463,8 +463,6 @@ Public Class frmUpdater
   End Sub
 
   Private Function ExeOeffnen(Optional ByVal StartPfad As String = "") As String
-    Dim sDateiName As String
-
     ExeOeffnen = ""
     With dlgOpenFile
       ' Wenn Dateiname vom Benutzer übergeben
@@ -475,8 +473,7 @@ Public Class frmUpdater
       .Filter = "Anwendungen (*.exe)|*.exe|Alle Dateien(*.*)|*.*"
       .FilterIndex = 1
       If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-        sDateiName = .FileName
-        ExeOeffnen = sDateiName
+        ExeOeffnen = .FileName
       End If
     End With
   End Function
