@@ -447,11 +447,11 @@ Public Class frmUpdater
   End Sub
 
   Private Sub SelbstTest()
-    Dim sTitel As String
+    Dim sParameter As String
 
     Me.Close()
-    sTitel = Application.StartupPath & ",Testnutzer,1,17.9.2008"
-    Process.Start(Application.ExecutablePath, sTitel)
+    sParameter = Application.StartupPath & ",Testnutzer,1,17.9.2008"
+    Process.Start(Application.ExecutablePath, sParameter)
   End Sub
 
   Private Sub cmdVergleich_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdVergleich.Click
@@ -485,7 +485,7 @@ Public Class frmUpdater
   Private Function CheckForExe(ByVal ExeName As String) As Boolean
     Dim sContent As String
     Dim sLines() As String
-    Dim sColons() As String
+    Dim sColumns() As String
     Dim i As Integer
 
     CheckForExe = False
@@ -493,9 +493,9 @@ Public Class frmUpdater
     sLines = Split(sContent, vbCrLf)
     For i = 0 To UBound(sLines)
       If sLines(i).StartsWith(ExeName, StringComparison.OrdinalIgnoreCase) Then
-        sColons = Split(sLines(i), ";")
-        If LCase(sColons(0)) = LCase(ExeName) Then
-          If DateiDownload(sColons(1) & "/Updates.txt", sDateiPfad & "\Updates.txt") Then
+        sColumns = Split(sLines(i), ";")
+        If LCase(sColumns(0)) = LCase(ExeName) Then
+          If DateiDownload(sColumns(1) & "/Updates.txt", sDateiPfad & "\Updates.txt") Then
             CheckForExe = True
           Else
             MsgBox("Software gefunden, aber keine Updates verfügbar.")
