@@ -62,7 +62,7 @@ Public Class frmUpdater
     For i = 1 To Len(sText)
       bAscii = Asc(Mid(sText, i, 1))
       If bAscii = 10 And bLastAscii <> 13 Then
-        sb.Append(Chr(13))
+        sb.Append(vbCr)
       End If
       sb.Append(Chr(bAscii))
       bLastAscii = bAscii
@@ -376,7 +376,7 @@ Public Class frmUpdater
         If i > 0 Then
           GetLocUpdates = GetLocUpdates & vbCrLf
         End If
-        GetLocUpdates = GetLocUpdates & .Item(0, i).Value & Chr(9) & .Item(2, i).Value
+        GetLocUpdates = GetLocUpdates & .Item(0, i).Value & vbTab & .Item(2, i).Value
       Next
     End With
   End Function
